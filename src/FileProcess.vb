@@ -1,0 +1,116 @@
+Module FileProcess
+
+    '********************************************************************************
+    'This function checks for the existence of a file. It returns true if the file exists.
+    'It returns false if the file does not exist.
+    '********************************************************************************
+
+    Public FileLocation As String
+
+    ''' <summary>
+    ''' Late bound to the Scripting.FileSystemObject COM class, so that class must be registered on
+    ''' the machine.
+    ''' </summary>
+    Public Function CheckIfFileExists(ByRef DetermineFilePath As String) As Boolean
+        On Error Resume Next
+
+        Dim objSystemObject
+        objSystemObject = CreateObject("Scripting.FileSystemObject")
+
+        If objSystemObject.FileExists(DetermineFilePath) = True Then
+            CheckIfFileExists = True
+        Else
+            CheckIfFileExists = False
+        End If
+    End Function
+
+    '********************************************************************************
+    'This function determines if a registration is genuine.
+    '********************************************************************************
+    Public Function IsRegistrationGenuine() As Boolean
+        On Error Resume Next
+        ' The key is the four txtSet boxes joined in order with hyphens, for example
+        ' "AB12-CD34-EF56-GH78".
+        If ValidateRegistrationKey(Activation.txtUserName.Text, Activation.txtSet1.Text & "-" & Activation.txtSet2.Text & "-" & Activation.txtSet3.Text & "-" & Activation.txtSet4.Text) Then
+            IsRegistrationGenuine = True
+        Else
+            IsRegistrationGenuine = False
+        End If
+    End Function
+
+    ''' <summary>
+    ''' For "C:\Docs\map.gif" the name "map.gif" is found at position 9, so the first 8 characters,
+    ''' "C:\Docs\", are returned with the trailing backslash. With no backslash the position is 0
+    ''' and an empty string comes back.
+    ''' </summary>
+    Public Function ReturnPathFromFile(ByVal RequestedFileName As String) As String
+        On Error Resume Next
+        Dim FilePosition As Integer
+        Dim JustFileName As String
+        'Retrieve the file name by itself....
+        JustFileName = StripFileNamePath(RequestedFileName)
+
+        'Lets determine the length of the request.... this will give us the length of text
+        'we wish to peel from the RequestedFileName variable
+        'Now lets remove the file name....
+        'lets determine file position
+        FilePosition = InStr(1, RequestedFileName, JustFileName) - 1
+        ReturnPathFromFile = Mid(RequestedFileName, 1, FilePosition)
+    End Function
+    'gets a filename extension.
+    Public Function GetFileExtension(ByVal Filename As String)
+        Dim x As Integer
+        Dim y As Integer
+        On Error Resume Next
+        'Starts from the last char in the string and works backwards
+        For x = Len(Filename) To 1 Step -1
+            'If finds a match the x becomes the position of the last "."
+            If Mid(Filename, x, 1) = "." Then
+                Exit For
+            End If
+        Next x
+        'Looks for the last "\" in the filename
+        For y = Len(Filename) To 1 Step -1
+            If Mid(Filename, y, 1) = "\" Then
+                'If the last "." is before the last "\" then the filename has no extension
+                If y > x Then
+                    Exit Function
+                End If
+                Exit For
+            End If
+        Next y
+        'If there is no extension.... nothing is returned
+        If x = 0 Then
+            Exit Function
+        Else
+            'Returns the extension (from the last period plus 1)
+            'to the end of the string
+            GetFileExtension = Mid(Filename, x + 1, Len(Filename) - x)
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Only backslashes are treated as separators. With none, t comes back unchanged.
+    ''' "C:\Docs\map.gif" gives "map.gif", and a trailing backslash gives an empty string.
+    ''' </summary>
+    Public Function StripFileNamePath(ByVal t As String) As String
+        On Error Resume Next
+        Dim SlashPosition As Integer
+
+        StripFileNamePath = t
+        Dim oldindex As Integer = InStr(t, "\")
+        Do While oldindex <> 0
+            SlashPosition = oldindex
+            ' Returns the location in the string of the first occurance
+            ' of "\" beginning the search at the first charcter
+            ' beyond the last found "\".  Thus we are slowly
+            ' moving forward though the string looking for "\"
+            oldindex = InStr(oldindex + 1, t, "\")
+        Loop
+        If SlashPosition > 0 Then
+            StripFileNamePath = Mid(t, SlashPosition + 1)
+        End If
+    End Function
+
+
+End Module
