@@ -30,8 +30,9 @@ Module FileProcess
     Public Function IsRegistrationGenuine() As Boolean
         On Error Resume Next
         ' The key is the four txtSet boxes joined in order with hyphens, for example
-        ' "AB12-CD34-EF56-GH78".
-        If ValidateRegistrationKey(Activation.txtUserName.Text, Activation.txtSet1.Text & "-" & Activation.txtSet2.Text & "-" & Activation.txtSet3.Text & "-" & Activation.txtSet4.Text) Then
+        ' "AB12-CD34-EF56-GH78". The name is passed in parentheses, as a copy, because
+        ' CheckRegCode pads its ByRef name argument and would write the padding back to the box.
+        If CheckRegCode((Activation.txtUserName.Text), Activation.txtSet1.Text & "-" & Activation.txtSet2.Text & "-" & Activation.txtSet3.Text & "-" & Activation.txtSet4.Text) Then
             IsRegistrationGenuine = True
         Else
             IsRegistrationGenuine = False
