@@ -463,15 +463,15 @@ ErrorHandler:
         ' Open the file 
         FileOpen(FileLocation, RequestedImage, OpenMode.Input)
         While Not EOF(FileLocation)
-            RecordLineHLD = LineInput(1)
+            RecordLineHLD = LineInput(FileLocation)
             LineCounter = LineCounter + 1
 
             ' Check if file is Imagination coordinate file
 
             ' Check line 1
             If LineCounter = 1 Then
-                ' Only a header containing "File version 1.0.0" passes without a prompt. Answering
-                ' Yes to either prompt opens the update page and stops loading.
+                ' Only a header containing "File version 1.0.0" passes without a prompt. Either
+                ' prompt stops loading; answering Yes also opens the update page.
                 If InStr(RecordLineHLD, "Imagination Image Map Editor Coordinate File") >= 1 Then
                     ' Correct file was selected. Check file version
                     If InStr(RecordLineHLD, "File version 1.0.0") >= 1 Then
@@ -481,18 +481,18 @@ ErrorHandler:
                         If MsgBox("The file you are attempting to open is from a newer version of the Imagination Image Map Editor. Would you like to visit the Imagination Image Map Editor software update/upgrade site to download the latest version of this program?" & vbCrLf & vbCrLf & "- Choose 'Yes' to check for a newer version of this software product." & vbCrLf & "- Choose 'No' or 'Cancel' to return to the Imagination Image Map Editor without opening the file.", MsgBoxStyle.Information + MsgBoxStyle.YesNoCancel, "Unrecognised File Format") = MsgBoxResult.Yes Then
                             ' Visit the Imagination Image Map Editor Website
                             System.Diagnostics.Process.Start("http://www.evmetor.net/updates/imagination.html")
-                            OpeningFile = False
-                            Exit Sub
                         End If
+                        OpeningFile = False
+                        Exit Sub
                     End If
                 Else
                     ' Wrong file version
                     If MsgBox("The file you are attempting to open is not supported by this version of the Imagination Image Map Editor. The file may be a file from a newer version of the program. Would you like to check for Imagination Image Map Editor software updates?" & vbCrLf & vbCrLf & "- Choose 'Yes' to check for a newer version of this software product." & vbCrLf & "- Choose 'No' or 'Cancel' to return to the Imagination Image Map Editor without opening the file.", MsgBoxStyle.Information + MsgBoxStyle.YesNoCancel, "Unrecognised File Format") = MsgBoxResult.Yes Then
                         ' Visit the Imagination Image Map Editor Website
                         System.Diagnostics.Process.Start("http://www.evmetor.net/updates/imagination.html")
-                        OpeningFile = False
-                        Exit Sub
                     End If
+                    OpeningFile = False
+                    Exit Sub
                 End If
             End If
 
