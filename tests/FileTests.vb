@@ -38,4 +38,57 @@ Public Class FileTests
         Run(Sub() main.OpenImageFile(map))
         Assert.Equal(3, main.lstMapProperties.Items.Count)
     End Sub
+
+    <Fact>
+    Sub MapGivenOnTheCommandLineIsOpenedAtStart()
+        Dim map = MapFile()
+        Dim start As New ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Imagination.exe") & """ """ & map & """") With {.UseShellExecute = False}
+        ' A fresh evaluation for the program
+        start.EnvironmentVariables("HOME") = NewFolder()
+        Using program = Process.Start(start)
+            Try
+                ' Continue the evaluation (Alt+C), then wait for the map's folder in the main window's title
+                Assert.Equal(0, Xdotool("search --sync --limit 1 --name ""Evaluation Version"" windowfocus --sync"))
+                Assert.Equal(0, Xdotool("key alt+c"))
+                Assert.Equal(0, Xdotool("search --sync --name " & IO.Path.GetFileName(IO.Path.GetDirectoryName(map))))
+            Finally
+                program.Kill()
+            End Try
+        End Using
+    End Sub
+
+    Private Function Xdotool(arguments As String) As Integer
+        Using command = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & arguments) With {.UseShellExecute = False})
+            command.WaitForExit()
+            Return command.ExitCode
+        End Using
+    End Function
+
+    <Fact>
+    Sub SaveAsWritesTheMapFormatAndSaveWritesTheSameFileAgain()
+        Dim main = StartMain()
+        Dim map = MapFile()
+        Dim copy = IO.Path.Combine(NewFolder(), "copy.map")
+        Dim text = MapText(IO.Path.Combine(IO.Path.GetDirectoryName(map), "picture.png"))
+        Run(Sub() main.OpenImageFile(map))
+        Run(Sub() main.mnuSaveContentsFileAs.PerformClick(), Choose(copy))
+        ' WriteLine ends the file with one more line break
+        Assert.Equal(text & vbCrLf, IO.File.ReadAllText(copy))
+        Assert.Equal("Imagination Image Map Editor - [" & copy & "]", main.Text)
+        Assert.False(main.boolDirty)
+        Run(Sub()
+                main.cmdDelete.PerformClick()
+                main.mnuSave.PerformClick()
+            End Sub)
+        Assert.Equal(text.Remove(text.IndexOf("elli"), text.IndexOf("rect") - text.IndexOf("elli")) & vbCrLf, IO.File.ReadAllText(copy))
+    End Sub
+
+    <Fact>
+    Sub FileHelpersSplitAtTheLastBackslashAndDot()
+        Assert.Equal("MAP", GetFileExtension("C:\Maps\site.v2\home.MAP"))
+        ' A dot in a folder's name is no extension
+        Assert.Null(GetFileExtension("C:\Maps\site.v2\home"))
+        Assert.Equal("home.MAP", StripFileNamePath("C:\Maps\site.v2\home.MAP"))
+        Assert.Equal("C:\Maps\site.v2\", ReturnPathFromFile("C:\Maps\site.v2\home.MAP"))
+    End Sub
 End Class
