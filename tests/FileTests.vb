@@ -25,7 +25,7 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Sub FileWithAWrongHeaderIsNotLoaded()
+    Sub WrongHeaderOrMissingFileIsNotLoaded()
         Dim main = StartMain()
         Dim wrong = IO.Path.Combine(NewFolder(), "notes.map")
         IO.File.WriteAllText(wrong, "Some other file" & vbCrLf & "line two" & vbCrLf & "line three" & vbCrLf & "a line that is long enough" & vbCrLf)
@@ -34,6 +34,9 @@ Public Class FileTests
         Assert.Contains("is not supported by this version", Messages.Single())
         Assert.Empty(main.lstMapProperties.Items)
         Assert.Equal("Imagination Image Map Editor", main.Text)
+        Run(Sub() main.OpenImageFile(IO.Path.Combine(NewFolder(), "missing.png")), Reply(DialogResult.OK))
+        Assert.Equal("The requested image file could not be found.", Messages.Single())
+        Assert.False(main.pnlPicture.Visible)
         ' A good file opened afterwards is read from its own start
         Run(Sub() main.OpenImageFile(map))
         Assert.Equal(3, main.lstMapProperties.Items.Count)
