@@ -40,9 +40,9 @@ Module FileProcess
     End Function
 
     ''' <summary>
-    ''' For "C:\Docs\map.gif" the name "map.gif" is found at position 9, so the first 8 characters,
-    ''' "C:\Docs\", are returned with the trailing backslash. With no backslash the position is 0
-    ''' and an empty string comes back.
+    ''' For "C:\Docs\map.gif" the name "map.gif" takes the last 7 of 15 characters, so the first 8,
+    ''' "C:\Docs\", are returned with the trailing backslash. With no backslash the whole path is the
+    ''' name and an empty string comes back.
     ''' </summary>
     Public Function ReturnPathFromFile(ByVal RequestedFileName As String) As String
         On Error Resume Next
@@ -54,8 +54,8 @@ Module FileProcess
         'Lets determine the length of the request.... this will give us the length of text
         'we wish to peel from the RequestedFileName variable
         'Now lets remove the file name....
-        'lets determine file position
-        FilePosition = InStr(1, RequestedFileName, JustFileName) - 1
+        'lets determine file position: the name is the end of the path, not its first occurrence
+        FilePosition = Len(RequestedFileName) - Len(JustFileName)
         ReturnPathFromFile = Mid(RequestedFileName, 1, FilePosition)
     End Function
     'gets a filename extension.

@@ -270,6 +270,11 @@ Public Class frmMain
         ' Hide pnlPicture box
         pnlPicture.Visible = False
 
+        ' Release the picture, and end a shape that was still being drawn
+        pnlPicture.Image.Dispose()
+        pnlPicture.Image = Nothing
+        ResetToNewShape()
+
         ' Reset mouse position status bar information
         statpnlMousePosition.Text = ""
         statPnlImageDimensions.Text = ""
@@ -344,6 +349,8 @@ Public Class frmMain
         If GetSetting("ImaginationImageMapEditor", "Settings", "DefaultDir", "") = "" Then
             ' check last open file directory, if no values then default to mydocuments
             cdlOpenImage.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        Else
+            cdlOpenImage.InitialDirectory = GetSetting("ImaginationImageMapEditor", "Settings", "DefaultDir", "")
         End If
 
         ' Display the Open Dialog Box
@@ -482,6 +489,7 @@ ErrorHandler:
                             ' Visit the Imagination Image Map Editor Website
                             System.Diagnostics.Process.Start("http://www.evmetor.net/updates/imagination.html")
                         End If
+                        FileClose(FileLocation)
                         OpeningFile = False
                         Exit Sub
                     End If
@@ -491,6 +499,7 @@ ErrorHandler:
                         ' Visit the Imagination Image Map Editor Website
                         System.Diagnostics.Process.Start("http://www.evmetor.net/updates/imagination.html")
                     End If
+                    FileClose(FileLocation)
                     OpeningFile = False
                     Exit Sub
                 End If
@@ -581,13 +590,11 @@ ErrorHandler:
             ' The current file path is offered as the default name.
             cdlSaveFile.FileName = MapCoordinateFileLocation
         End If
-        cdlSaveFile.ShowDialog()
-
         ' If a file has been selected/entered, save the file
-        If cdlSaveFile.FileName <> "" Then
+        If cdlSaveFile.ShowDialog() = DialogResult.OK And cdlSaveFile.FileName <> "" Then
             SaveMapCoordinateFile(cdlSaveFile.FileName)
         Else
-            ' No file was entered, do not save the file
+            ' The dialog was cancelled or no file was entered, do not save the file
         End If
 
         ' The folder of the saved file is remembered for the next open dialog.
@@ -813,6 +820,7 @@ ErrorHandler:
 
         p.Dispose()
         dp.Dispose()
+        b.Dispose()
         g.Dispose()
     End Sub
 
@@ -915,6 +923,7 @@ ErrorHandler:
 
         p.Dispose()
         dp.Dispose()
+        b.Dispose()
         g.Dispose()
     End Sub
 
@@ -927,6 +936,9 @@ ErrorHandler:
         On Error Resume Next
         ' Delete the selected listview item
         lstMapProperties.Items(cboShape.SelectedIndex).Remove()
+
+        ' Mark the document as dirty
+        boolDirty = True
 
         ' Refresh the picture box to reflect the designated selected area is no longer on screen.
         pnlPicture.Refresh()
@@ -1140,6 +1152,11 @@ ErrorHandler:
     ''' </summary>
     Public Sub UpdateAreaProperties()
         On Error Resume Next
+        ' A value that differs from the list marks the document as dirty
+        With lstMapProperties.Items(cboShape.SelectedIndex)
+            boolDirty = boolDirty Or .SubItems(3).Text <> txtTagName.Text Or .SubItems(4).Text <> txtTagHyperlink.Text Or .SubItems(5).Text <> txtTagAlt.Text Or .SubItems(6).Text <> txtTagTarget.Text
+        End With
+
         ' Put current values into the listview after the listview has been updated
         lstMapProperties.Items(cboShape.SelectedIndex).SubItems(3).Text = txtTagName.Text
         lstMapProperties.Items(cboShape.SelectedIndex).SubItems(4).Text = txtTagHyperlink.Text
@@ -1259,6 +1276,10 @@ ErrorHandler:
                 g.DrawLine(p, counter, 15, counter, 20)
             End If
         Next
+
+        p.Dispose()
+        f.Dispose()
+        a.Dispose()
     End Sub
 
     Private Sub pnlRulerLeft_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlRulerLeft.Paint
@@ -1296,6 +1317,10 @@ ErrorHandler:
             End If
         Next
 
+        p.Dispose()
+        f.Dispose()
+        a.Dispose()
+        s.Dispose()
     End Sub
 
     Private Sub tbrMain_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrMain.ButtonClick
@@ -1674,7 +1699,8 @@ ErrorHandler:
 
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
         On Error Resume Next
-        End
+        ' Closing the main form ends the program after frmMain_Closing has asked about unsaved changes
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -1694,6 +1720,9 @@ ErrorHandler:
             If intreply = vbYes Then ' The user has cast a vote in favour of saving the image map before closing.
                 ' Call the function SaveChanges.
                 SaveExistingCoordinatesFile()
+
+                ' A save that was cancelled or failed leaves the map dirty and the program open
+                e.Cancel = boolDirty
             ElseIf intreply = vbCancel Then ' The user has cast a vote to cancel the close operation
                 e.Cancel = True
 

@@ -67,8 +67,6 @@ Module modErrors
 
                 MsgBox("There are too many files open." & vbCrLf & "Please close some, and try again.", CType(MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, MsgBoxStyle), "Too Many Files Open")
 
-                Resume Next
-
             Case 7
 
                 MsgBox("There is not enough memory to complete the operation." & vbCrLf & "Please close some applications, and then try again.", CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, MsgBoxStyle), "Out of Memory")

@@ -55,8 +55,11 @@ Public Class EditingTests
     <Fact>
     Sub PropertiesAreWrittenBackWhenABoxLosesFocus()
         Dim main = OpenedMap()
+        Dim dirtyWhenUnchanged As Boolean
         Run(Sub()
                 main.cboShape.SelectedIndex = 1
+                Raise(main.txtTagAlt, "OnLostFocus", EventArgs.Empty)
+                dirtyWhenUnchanged = main.boolDirty
                 Raise(main.txtTagName, "OnGotFocus", EventArgs.Empty)
                 main.txtTagName.Text = "Square"
                 Raise(main.txtTagName, "OnLostFocus", EventArgs.Empty)
@@ -70,6 +73,8 @@ Public Class EditingTests
         Assert.Equal({"Sun", "Square", "Tri"}, main.cboShape.Items.Cast(Of String)())
         Assert.Equal(1, main.cboShape.SelectedIndex)
         Assert.Equal("rect|60,10,100,40,|Square|box.html|A box|_top", Rows(main)(1))
+        Assert.False(dirtyWhenUnchanged)
+        Assert.True(main.boolDirty)
     End Sub
 
     <Fact>
@@ -82,6 +87,7 @@ Public Class EditingTests
         Assert.Equal({"Sun", "Tri"}, main.cboShape.Items.Cast(Of String)())
         Assert.Equal({"elli", "poly"}, Rows(main).Select(Function(row) row.Substring(0, 4)))
         Assert.Equal(0, main.cboShape.SelectedIndex)
+        Assert.True(main.boolDirty)
         Run(Sub()
                 main.mnuDelete.PerformClick()
                 main.mnuDelete.PerformClick()
@@ -131,6 +137,11 @@ Public Class EditingTests
         Assert.Single(main.lstMapProperties.Items)
         Assert.Equal(source, main.ImageFileLocation)
         Run(Sub() main.Close(), Reply(DialogResult.Cancel))
+        Assert.True(main.Visible)
+        ' Yes with a cancelled Save As keeps the program open too, and File > Exit asks the same
+        Run(Sub() main.Close(), Reply(DialogResult.Yes), Sub(dialog) dialog.DialogResult = DialogResult.Cancel)
+        Assert.True(main.Visible)
+        Run(Sub() main.mnuExit.PerformClick(), Reply(DialogResult.Cancel))
         Assert.True(main.Visible)
         ' No discards the map before the open dialog, which is cancelled here
         Run(Sub() main.mnuNew.PerformClick(), Reply(DialogResult.No), Sub(dialog) dialog.DialogResult = DialogResult.Cancel)

@@ -37,6 +37,9 @@ Public Class FileTests
         Run(Sub() main.OpenImageFile(IO.Path.Combine(NewFolder(), "missing.png")), Reply(DialogResult.OK))
         Assert.Equal("The requested image file could not be found.", Messages.Single())
         Assert.False(main.pnlPicture.Visible)
+        ' The message for too many open files returns to its caller
+        Run(Sub() GeneralFileError(67), Reply(DialogResult.OK))
+        Assert.StartsWith("There are too many files open.", Messages.Single())
         ' A good file opened afterwards is read from its own start
         Run(Sub() main.OpenImageFile(map))
         Assert.Equal(3, main.lstMapProperties.Items.Count)
@@ -83,7 +86,15 @@ Public Class FileTests
                 main.cmdDelete.PerformClick()
                 main.mnuSave.PerformClick()
             End Sub)
-        Assert.Equal(text.Remove(text.IndexOf("elli"), text.IndexOf("rect") - text.IndexOf("elli")) & vbCrLf, IO.File.ReadAllText(copy))
+        Dim saved = text.Remove(text.IndexOf("elli"), text.IndexOf("rect") - text.IndexOf("elli")) & vbCrLf
+        Assert.Equal(saved, IO.File.ReadAllText(copy))
+        ' A cancelled Save As writes nothing, though the dialog offers the current path
+        Run(Sub()
+                main.cmdDelete.PerformClick()
+                main.mnuSaveContentsFileAs.PerformClick()
+            End Sub, Sub(dialog) dialog.DialogResult = DialogResult.Cancel)
+        Assert.Equal(saved, IO.File.ReadAllText(copy))
+        Assert.True(main.boolDirty)
     End Sub
 
     <Fact>
