@@ -346,11 +346,12 @@ Public Class frmMain
 
         ' GetSetting and SaveSetting keep this folder in the current user's registry settings. The
         ' dialog starts in My Documents only when no folder has been saved yet.
-        If GetSetting("ImaginationImageMapEditor", "Settings", "DefaultDir", "") = "" Then
+        Dim DefaultDir As String = GetSetting("ImaginationImageMapEditor", "Settings", "DefaultDir", "")
+        If DefaultDir = "" Then
             ' check last open file directory, if no values then default to mydocuments
             cdlOpenImage.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         Else
-            cdlOpenImage.InitialDirectory = GetSetting("ImaginationImageMapEditor", "Settings", "DefaultDir", "")
+            cdlOpenImage.InitialDirectory = DefaultDir
         End If
 
         ' Display the Open Dialog Box
