@@ -238,7 +238,7 @@ Public Class frmMain
 
         ' Set shape ID to zero
 
-        ShapeID = CType(0, Long)
+        ShapeID = 0
 
         ' Make document clean
         boolDirty = False
@@ -998,10 +998,10 @@ ErrorHandler:
         ShapeOpen = False
 
         ' Set coords for both points to null
-        CoordinatePoint1x = CType(0, Long)
-        CoordinatePoint1y = CType(0, Long)
-        CoordinatePoint2x = CType(0, Long)
-        CoordinatePoint2y = CType(0, Long)
+        CoordinatePoint1x = 0
+        CoordinatePoint1y = 0
+        CoordinatePoint2x = 0
+        CoordinatePoint2y = 0
     End Sub
 
     Public Sub CloseOpenPolygon()
@@ -1447,8 +1447,8 @@ ErrorHandler:
             CreateNewMapComponent(1)
 
             ' Draw Ellipse
-            CoordinatePoint1x = CType(e.X, Long)
-            CoordinatePoint1y = CType(e.Y, Long)
+            CoordinatePoint1x = e.X
+            CoordinatePoint1y = e.Y
 
         ElseIf RequestedTool = 2 Then
             pnlPicture.Refresh()
@@ -1457,8 +1457,8 @@ ErrorHandler:
             CreateNewMapComponent(2)
 
             ' Draw Rectangle
-            CoordinatePoint1x = CType(e.X, Long)
-            CoordinatePoint1y = CType(e.Y, Long)
+            CoordinatePoint1x = e.X
+            CoordinatePoint1y = e.Y
 
         ElseIf RequestedTool = 3 Then
             ' The mouse's clicking behaves like a pen whereby an outline of the selected shape starts to appear when the later points
