@@ -107,7 +107,7 @@ Public Class frmMain
         Dim Point2Y As Long
 
         ' Counter
-        Dim ComaCounter As Integer
+        Dim CommaCounter As Integer
 
         ' Full image map design storage
         Dim CreateImageMap As String
@@ -139,20 +139,18 @@ Public Class frmMain
                         commapos = InStr(1, strPtHLD, ",")
                         CoordinateValue = CType(Mid(strPtHLD, 1, commapos - 1), Long)
                         strPtHLD = Mid(strPtHLD, commapos + 1)
-                        ' Values arrive as x1, y1, x2, y2. The first y goes into Point2Y and the
-                        ' second into Point1Y, and the coords formula below relies on that
-                        ' mapping.
-                        Select Case ComaCounter
+                        ' Values arrive as x1, y1, x2, y2.
+                        Select Case CommaCounter
                             Case 0
                                 Point1X = CoordinateValue
                             Case 1
-                                Point2Y = CoordinateValue
+                                Point1Y = CoordinateValue
                             Case 2
                                 Point2X = CoordinateValue
                             Case 3
-                                Point1Y = CoordinateValue
+                                Point2Y = CoordinateValue
                         End Select
-                        ComaCounter = ComaCounter + 1
+                        CommaCounter = CommaCounter + 1
                     End While
                     ' Stored circle corners are the top-left and bottom-right of a square box,
                     ' already sorted and squared in pnlPicture_MouseUp. The centre is the middle
@@ -160,7 +158,7 @@ Public Class frmMain
                     ' "30,40,20". Dividing with / yields a Double, and CType to Integer rounds
                     ' halves to even, so a box 45 pixels wide gives radius 22.
                     CreateImageMap = CreateImageMap & " coords=" _
-                        & """" & CType((Point2X - Point1X) / 2 + Point1X, Integer) & "," & CType((Point1Y - Point2Y) / 2 + Point2Y, Integer) _
+                        & """" & CType((Point2X - Point1X) / 2 + Point1X, Integer) & "," & CType((Point2Y - Point1Y) / 2 + Point1Y, Integer) _
                         & "," & CType((Point2X - Point1X) / 2, Integer) & """"
                 Case "rect"
                     CreateImageMap = CreateImageMap & " shape=" & """" & "rect" & """"
@@ -191,7 +189,7 @@ Public Class frmMain
             End If
 
             ' Reset variable
-            ComaCounter = 0
+            CommaCounter = 0
             CreateImageMap = CreateImageMap & ">"
         Next
         CreateImageMap = CreateImageMap & Chr(13) & Chr(10) & "</map>" & Chr(13) & Chr(10)
@@ -688,68 +686,67 @@ ErrorHandler:
 
         ' Plot out Coordinates
 
-        Dim counter As Integer
-        Dim counter2 As Integer
-        Dim ComaCounter As Integer
+        Dim LastIndex As Integer
+        Dim ItemIndex As Integer
+        Dim CommaCounter As Integer
         Dim CoordinateData As String
         Dim commapos As Integer
         Dim CoordinateValue As Long
 
         ' Clutter reduction variables
-        Dim Point1Array As Long
-        Dim Point2Array As Long
-        Dim Point1Array2 As Long
-        Dim Point2Array2 As Long
+        Dim Point1X As Long
+        Dim Point2X As Long
+        Dim Point1Y As Long
+        Dim Point2Y As Long
 
         ' While a shape is still being drawn, its list entry holds incomplete coordinates. When
         ' there are more than two items, that last entry is left out of the redraw.
         If ShapeOpen Then
             If lstMapProperties.Items.Count > 2 Then
-                counter = lstMapProperties.Items.Count - 2
+                LastIndex = lstMapProperties.Items.Count - 2
             End If
         Else
-            counter = lstMapProperties.Items.Count - 1
+            LastIndex = lstMapProperties.Items.Count - 1
         End If
         ' The loop index is passed as the shape number, so highlighting compares list positions.
         ' These equal cboShape indexes because both controls hold the same shapes in the same
         ' order.
-        For counter2 = 0 To counter
+        For ItemIndex = 0 To LastIndex
             ' Collect the information from the string containing coordinate data
-            If lstMapProperties.Items(counter2).SubItems(1).Text = "elli" Or lstMapProperties.Items(counter2).SubItems(1).Text = "rect" Then
-                CoordinateData = lstMapProperties.Items(counter2).SubItems(2).Text
+            If lstMapProperties.Items(ItemIndex).SubItems(1).Text = "elli" Or lstMapProperties.Items(ItemIndex).SubItems(1).Text = "rect" Then
+                CoordinateData = lstMapProperties.Items(ItemIndex).SubItems(2).Text
 
                 While CoordinateData <> "," And CoordinateData <> ""
                     commapos = InStr(1, CoordinateData, ",")
                     CoordinateValue = CType(Mid(CoordinateData, 1, commapos - 1), Long)
                     CoordinateData = Mid(CoordinateData, commapos + 1)
-                    ' This is the same x1, y1, x2, y2 mapping as the export. Point2Array2 holds
-                    ' the first y and Point1Array2 the second.
-                    Select Case ComaCounter
+                    ' Values arrive as x1, y1, x2, y2, as in the export.
+                    Select Case CommaCounter
                         Case 0
-                            Point1Array = CoordinateValue
+                            Point1X = CoordinateValue
                         Case 1
-                            Point2Array2 = CoordinateValue
+                            Point1Y = CoordinateValue
                         Case 2
-                            Point2Array = CoordinateValue
+                            Point2X = CoordinateValue
                         Case 3
-                            Point1Array2 = CoordinateValue
+                            Point2Y = CoordinateValue
                     End Select
-                    ComaCounter = ComaCounter + 1
+                    CommaCounter = CommaCounter + 1
                 End While
             End If
 
             ' Reset variable
-            ComaCounter = 0
+            CommaCounter = 0
 
             ' Draw the line based on what information was recovered
-            If lstMapProperties.Items(counter2).SubItems(1).Text = "elli" Then
+            If lstMapProperties.Items(ItemIndex).SubItems(1).Text = "elli" Then
                 ' Ellipse - This is why we needed ULx, ULy and LRx, LRy
-                DrawEllipse(Point1Array, Point2Array2, Point2Array, Point1Array2, counter2)
-            ElseIf lstMapProperties.Items(counter2).SubItems(1).Text = "rect" Then
-                DrawRectangle(Point1Array, Point2Array2, Point2Array, Point1Array2, counter2)
+                DrawEllipse(Point1X, Point1Y, Point2X, Point2Y, ItemIndex)
+            ElseIf lstMapProperties.Items(ItemIndex).SubItems(1).Text = "rect" Then
+                DrawRectangle(Point1X, Point1Y, Point2X, Point2Y, ItemIndex)
             Else
                 ' Poly
-                DrawPolygon(lstMapProperties.Items(counter2).SubItems(2).Text)
+                DrawPolygon(lstMapProperties.Items(ItemIndex).SubItems(2).Text)
             End If
         Next
 
@@ -835,9 +832,9 @@ ErrorHandler:
         Dim PolygonData As Long
 
         ' Clutter reduction variables
-        Dim Point1Array As Long
-        Dim Point2Array As Long
-        Dim Point2Array2 As Long
+        Dim StartX As Long
+        Dim EndX As Long
+        Dim StartY As Long
 
         p = New Pen(Color.Red)
         g = pnlPicture.CreateGraphics
@@ -853,15 +850,15 @@ ErrorHandler:
             ' (10,10)-(50,10) and then (50,10)-(50,40).
             Select Case counter
                 Case 0
-                    Point1Array = PolygonData
+                    StartX = PolygonData
                 Case 1
-                    Point2Array2 = PolygonData
+                    StartY = PolygonData
                 Case 2
-                    Point2Array = PolygonData
+                    EndX = PolygonData
                 Case 3
-                    g.DrawLine(p, Point1Array, Point2Array2, Point2Array, PolygonData)
-                    Point1Array = Point2Array
-                    Point2Array2 = PolygonData
+                    g.DrawLine(p, StartX, StartY, EndX, PolygonData)
+                    StartX = EndX
+                    StartY = PolygonData
                     counter = 1
             End Select
 
