@@ -453,23 +453,23 @@ ErrorHandler:
         CloseImageMap()
     End Sub
 
-    Public Sub OpenMapSourceFile(ByVal RequestedImage As String)
+    Public Sub OpenMapSourceFile(ByVal RequestedMapFile As String)
         On Error Resume Next
         ' Open the Imagination Image Map Editor Coordinate File (.map)
 
         ' Open file
-        Dim FileLocation As Integer
+        Dim FileNumber As Integer
         Dim RecordLineHLD As String
-        Dim ItemDesignated As Integer
+        Dim TabPosition As Integer
         Dim LineCounter As Long
 
-        ' What is the file location
-        FileLocation = FreeFile()
+        ' Get a free file number
+        FileNumber = FreeFile()
 
         ' Open the file 
-        FileOpen(FileLocation, RequestedImage, OpenMode.Input)
-        While Not EOF(FileLocation)
-            RecordLineHLD = LineInput(FileLocation)
+        FileOpen(FileNumber, RequestedMapFile, OpenMode.Input)
+        While Not EOF(FileNumber)
+            RecordLineHLD = LineInput(FileNumber)
             LineCounter = LineCounter + 1
 
             ' Check if file is Imagination coordinate file
@@ -488,7 +488,7 @@ ErrorHandler:
                             ' Visit the Imagination Image Map Editor Website
                             System.Diagnostics.Process.Start("http://www.evmetor.net/updates/imagination.html")
                         End If
-                        FileClose(FileLocation)
+                        FileClose(FileNumber)
                         OpeningFile = False
                         Exit Sub
                     End If
@@ -498,7 +498,7 @@ ErrorHandler:
                         ' Visit the Imagination Image Map Editor Website
                         System.Diagnostics.Process.Start("http://www.evmetor.net/updates/imagination.html")
                     End If
-                    FileClose(FileLocation)
+                    FileClose(FileNumber)
                     OpeningFile = False
                     Exit Sub
                 End If
@@ -532,30 +532,29 @@ ErrorHandler:
                     ' Part 1...
                     lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(Mid(RecordLineHLD, 1, 4))
                     ' Part 2...
-                    ItemDesignated = InStr(RecordLineHLD, Chr(9))
+                    TabPosition = InStr(RecordLineHLD, Chr(9))
                     ' Fields are separated by tabs: type (first four characters), coordinates,
                     ' title, href, alt and target. Each field is the text between one tab and the
                     ' next.
-                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(Mid(RecordLineHLD, ItemDesignated + 1, InStr(ItemDesignated + 1, RecordLineHLD, Chr(9)) - (ItemDesignated + 1)))
+                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(Mid(RecordLineHLD, TabPosition + 1, InStr(TabPosition + 1, RecordLineHLD, Chr(9)) - (TabPosition + 1)))
                     ' Part 3...
-                    ItemDesignated = InStr(ItemDesignated + 1, RecordLineHLD, Chr(9))
-                    Dim CoordinatesString As Object
-                    CoordinatesString = Mid(RecordLineHLD, ItemDesignated + 1, InStr(ItemDesignated + 1, RecordLineHLD, Chr(9)) - (ItemDesignated + 1))
-                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(CoordinatesString)
+                    TabPosition = InStr(TabPosition + 1, RecordLineHLD, Chr(9))
+                    Dim ShapeTitle As String
+                    ShapeTitle = Mid(RecordLineHLD, TabPosition + 1, InStr(TabPosition + 1, RecordLineHLD, Chr(9)) - (TabPosition + 1))
+                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(ShapeTitle)
                     ' The title is also added to cboShape, which keeps the combobox in step with
                     ' the list by index.
-                    cboShape.Items.Add(CoordinatesString)
-                    CoordinatesString = ""
+                    cboShape.Items.Add(ShapeTitle)
                     ' Part 4...
-                    ItemDesignated = InStr(ItemDesignated + 1, RecordLineHLD, Chr(9))
-                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(Mid(RecordLineHLD, ItemDesignated + 1, InStr(ItemDesignated + 1, RecordLineHLD, Chr(9)) - (ItemDesignated + 1)))
+                    TabPosition = InStr(TabPosition + 1, RecordLineHLD, Chr(9))
+                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(Mid(RecordLineHLD, TabPosition + 1, InStr(TabPosition + 1, RecordLineHLD, Chr(9)) - (TabPosition + 1)))
                     ' Part 5...
-                    ItemDesignated = InStr(ItemDesignated + 1, RecordLineHLD, Chr(9))
-                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(Mid(RecordLineHLD, ItemDesignated + 1, InStr(ItemDesignated + 1, RecordLineHLD, Chr(9)) - (ItemDesignated + 1)))
+                    TabPosition = InStr(TabPosition + 1, RecordLineHLD, Chr(9))
+                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(Mid(RecordLineHLD, TabPosition + 1, InStr(TabPosition + 1, RecordLineHLD, Chr(9)) - (TabPosition + 1)))
                     ' Part 6...
-                    ItemDesignated = InStr(ItemDesignated + 1, RecordLineHLD, Chr(9))
+                    TabPosition = InStr(TabPosition + 1, RecordLineHLD, Chr(9))
                     ' The target is the last field and takes the rest of the line.
-                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(Mid(RecordLineHLD, ItemDesignated + 1))
+                    lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(Mid(RecordLineHLD, TabPosition + 1))
 
                     ' Shape not currently being drawn
                     ShapeOpen = False
@@ -563,9 +562,9 @@ ErrorHandler:
             End If
         End While
 
-        FileClose(FileLocation)
-        MapCoordinateFileLocation = RequestedImage
-        Me.Text = "Imagination Image Map Editor - " & "[" & RequestedImage & "]"
+        FileClose(FileNumber)
+        MapCoordinateFileLocation = RequestedMapFile
+        Me.Text = "Imagination Image Map Editor - " & "[" & RequestedMapFile & "]"
 
         ' Document is not dirty. It has just been opened or a new document successfully saved.
         boolDirty = False
@@ -627,22 +626,22 @@ ErrorHandler:
         On Error Resume Next
         ' Store the coordinates to the supplied coordinate file name
         Dim ContentsOfFile As String
-        Dim ContentsOfFileHLD As Object
-        Dim ContentsOfFileHLD2 As Object
-        Dim ContentsOfFileHLD4 As Integer
+        Dim objFileSystem As Object
+        Dim objTextFile As Object
+        Dim ItemIndex As Integer
 
         ' OpenMapSourceFile accepts the file only if this line contains both this header text and
         ' "File version 1.0.0".
         ContentsOfFile = "Imagination Image Map Editor Coordinate File (File version 1.0.0)" & vbCrLf
         ContentsOfFile = ContentsOfFile & "Download the program to edit this image map file at http://www.elvonex.com/imagination.html" & Chr(13) & Chr(10)
         ContentsOfFile = ContentsOfFile & "SOURCE FILE: " & ImageFileLocation & vbCrLf
-        For ContentsOfFileHLD4 = 0 To lstMapProperties.Items.Count - 1
-            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ContentsOfFileHLD4).SubItems(1).Text & Chr(9)
-            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ContentsOfFileHLD4).SubItems(2).Text & Chr(9)
-            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ContentsOfFileHLD4).SubItems(3).Text & Chr(9)
-            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ContentsOfFileHLD4).SubItems(4).Text & Chr(9)
-            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ContentsOfFileHLD4).SubItems(5).Text & Chr(9)
-            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ContentsOfFileHLD4).SubItems(6).Text & Chr(13) & Chr(10)
+        For ItemIndex = 0 To lstMapProperties.Items.Count - 1
+            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ItemIndex).SubItems(1).Text & Chr(9)
+            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ItemIndex).SubItems(2).Text & Chr(9)
+            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ItemIndex).SubItems(3).Text & Chr(9)
+            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ItemIndex).SubItems(4).Text & Chr(9)
+            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ItemIndex).SubItems(5).Text & Chr(9)
+            ContentsOfFile = ContentsOfFile & lstMapProperties.Items(ItemIndex).SubItems(6).Text & Chr(13) & Chr(10)
         Next
 
         ' Save coordinates in { ContentsOfFile }
@@ -652,13 +651,13 @@ ErrorHandler:
 
         ' From here on, errors go to ErrorHandler instead of being skipped, so a failed write
         ' never reaches the lines that mark the document clean.
-        ContentsOfFileHLD = CreateObject("Scripting.FileSystemObject")
-        With ContentsOfFileHLD
+        objFileSystem = CreateObject("Scripting.FileSystemObject")
+        With objFileSystem
             ' Passing True makes CreateTextFile overwrite an existing file.
-            ContentsOfFileHLD2 = .CreateTextFile(RequestedFileName, True)
+            objTextFile = .CreateTextFile(RequestedFileName, True)
         End With
         ' Write the text to the file
-        With ContentsOfFileHLD2
+        With objTextFile
             ' WriteLine adds one more line break after the last record, so the file ends in an
             ' empty line that the loader skips.
             .WriteLine(ContentsOfFile)
