@@ -1048,14 +1048,14 @@ ErrorHandler:
 
         ' Synchronise the toolbar and the menu with the appropriate tool that has been selected.
 
-        ' Check how many buttons are on the bar
-        For intButtonClicked As Integer = 1 To 3
+        ' Go through the three mapping tools
+        For ToolNumber As Integer = 1 To 3
             ' Check which button has been selected
-            If intButtonClicked = SelectedTool Then
+            If ToolNumber = SelectedTool Then
                 ' Push the button that has been selected
-                tbrMain.Buttons(intButtonClicked + 4).Pushed = True
+                tbrMain.Buttons(ToolNumber + 4).Pushed = True
             Else
-                tbrMain.Buttons(intButtonClicked + 4).Pushed = False
+                tbrMain.Buttons(ToolNumber + 4).Pushed = False
             End If
         Next
 
@@ -1092,17 +1092,17 @@ ErrorHandler:
         ShapeID = ShapeID + 1
 
         ' Create a name for the new item
-        Dim NewCircle As String
+        Dim NewShapeName As String
         If ImageComponentType = 1 Then
-            NewCircle = "Circle_Shape" & ShapeID
+            NewShapeName = "Circle_Shape" & ShapeID
         ElseIf ImageComponentType = 2 Then
-            NewCircle = "Rectangle_Shape" & ShapeID
+            NewShapeName = "Rectangle_Shape" & ShapeID
         ElseIf ImageComponentType = 3 Then
-            NewCircle = "Polygon_Shape" & ShapeID
+            NewShapeName = "Polygon_Shape" & ShapeID
         End If
 
         ' Add the name to the combobox
-        cboShape.Items.Add(NewCircle)
+        cboShape.Items.Add(NewShapeName)
 
         ' Add the listview item
         lstMapProperties.Items.Add(ShapeID)
@@ -1124,7 +1124,7 @@ ErrorHandler:
         lstMapProperties.Items(ListItemBeingEdited).SubItems.Add("")
 
         ' Add further subitems to listview
-        lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(NewCircle)
+        lstMapProperties.Items(ListItemBeingEdited).SubItems.Add(NewShapeName)
         lstMapProperties.Items(ListItemBeingEdited).SubItems.Add("")
         lstMapProperties.Items(ListItemBeingEdited).SubItems.Add("")
         lstMapProperties.Items(ListItemBeingEdited).SubItems.Add("")
