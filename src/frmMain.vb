@@ -1758,8 +1758,7 @@ ErrorHandler:
         Dim CHMHtml As String = Path & "Imagination.chm::/topics/Index.htm"
 
         ' Call the html help function from the modLaunchHTMLHelp module
-        ' 0 is for Open
-        HtmlHelp(Me.Handle.ToInt32, CHMHtml, 0, 0)
+        HtmlHelp(Me.Handle.ToInt32, CHMHtml, HH_DISPLAY_TOPIC, 0)
     End Sub
 
     Private Sub txtTagName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTagName.GotFocus

@@ -7,8 +7,8 @@ Module modLaunchHTMLHelp
     Public Const HH_GET_WIN_TYPE As Short = &H5  'Return the window information
     Public Const HH_GET_WIN_HANDLE As Short = &H6    'returns the window handle for the current help window
     Public Const HH_DISPLAY_TEXT_POPUP As Short = &HE    'Display a popup window, dwData is the element to be loaded
-    Public Const HH_HELP_CONTENT As Short = &HF  'Display the entry from the index pointed to by dwData
-    Public Const HH_TP_HELP_CONEXTMENU As Short = &H10   'Same as HH_DISPLAY_TEXT_POPUP but, used for frames based pages
+    Public Const HH_HELP_CONTEXT As Short = &HF  'Display the entry from the index pointed to by dwData
+    Public Const HH_TP_HELP_CONTEXTMENU As Short = &H10   'Same as HH_DISPLAY_TEXT_POPUP but, used for frames based pages
     Public Const HH_TP_HELP_WM_HELP As Short = &H11  'Display the window pointed to by hWnd, displays a context sensitive help file
 
     ''' <summary>
