@@ -91,25 +91,25 @@ Module FileProcess
     End Function
 
     ''' <summary>
-    ''' Only backslashes are treated as separators. With none, t comes back unchanged.
+    ''' Only backslashes are treated as separators. With none, FilePath comes back unchanged.
     ''' "C:\Docs\map.gif" gives "map.gif", and a trailing backslash gives an empty string.
     ''' </summary>
-    Public Function StripFileNamePath(ByVal t As String) As String
+    Public Function StripFileNamePath(ByVal FilePath As String) As String
         On Error Resume Next
         Dim SlashPosition As Integer
 
-        StripFileNamePath = t
-        Dim oldindex As Integer = InStr(t, "\")
+        StripFileNamePath = FilePath
+        Dim oldindex As Integer = InStr(FilePath, "\")
         Do While oldindex <> 0
             SlashPosition = oldindex
             ' Returns the location in the string of the first occurance
             ' of "\" beginning the search at the first charcter
             ' beyond the last found "\".  Thus we are slowly
             ' moving forward though the string looking for "\"
-            oldindex = InStr(oldindex + 1, t, "\")
+            oldindex = InStr(oldindex + 1, FilePath, "\")
         Loop
         If SlashPosition > 0 Then
-            StripFileNamePath = Mid(t, SlashPosition + 1)
+            StripFileNamePath = Mid(FilePath, SlashPosition + 1)
         End If
     End Function
 
